@@ -1,5 +1,5 @@
 Public Class Form1Tests
-    Private Const Remove = "HKEY_CLASSES_ROOT\lnkfile\IsShortcut" & vbLf & "HKEY_CLASSES_ROOT\piffile\IsShortcut" & vbLf & "HKEY_CLASSES_ROOT\lnkfile\NeverShowExt" & vbLf
+    Private Const WithArrows = "HKEY_CLASSES_ROOT\lnkfile\IsShortcut" & vbLf & "HKEY_CLASSES_ROOT\piffile\IsShortcut" & vbLf & "HKEY_CLASSES_ROOT\lnkfile\NeverShowExt" & vbLf
     Private ReadOnly registry As String = Path.GetTempFileName()
     Private ReadOnly log As String = Path.GetTempFileName()
 
@@ -57,7 +57,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub RemoveDeletesTheArrowAndRestartsExplorer()
-        File.WriteAllText(registry, Remove)
+        File.WriteAllText(registry, WithArrows)
         Assert.True(Press("Button1", "Yes"))
         Assert.Equal({"taskkill /f /im explorer.exe", "explorer.exe"}, LogLines(2))
         Assert.Equal({"HKEY_CLASSES_ROOT\lnkfile\NeverShowExt"}, File.ReadAllLines(registry))
@@ -73,12 +73,12 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub AnsweringNoChangesNothing()
-        File.WriteAllText(registry, Remove)
+        File.WriteAllText(registry, WithArrows)
         Assert.True(Press("Button1", "No"))
         Assert.True(Press("Button2", "No"))
         Threading.Thread.Sleep(2000)
         Assert.Empty(File.ReadAllLines(log))
-        Assert.Equal(Remove, File.ReadAllText(registry))
+        Assert.Equal(WithArrows, File.ReadAllText(registry))
     End Sub
 
     <Fact>
