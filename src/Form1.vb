@@ -23,7 +23,7 @@ Public Class Form1
         If r = vbYes Then
             ' Re-adding IsShortcut brings the arrow back; explorer must then restart before icons
             ' change.
-            Shell("cmd /c reg add ""HKEY_CLASSES_ROOT\lnkfile"" /v IsShortcut /f & taskkill /f /im explorer.exe & start explorer.exe", AppWinStyle.Hide)
+            Shell("cmd /c reg add ""HKEY_CLASSES_ROOT\lnkfile"" /v IsShortcut /f & reg add ""HKEY_CLASSES_ROOT\piffile"" /v IsShortcut /f & taskkill /f /im explorer.exe & start explorer.exe", AppWinStyle.Hide)
         Else
             Exit Sub
         End If

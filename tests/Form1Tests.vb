@@ -68,7 +68,7 @@ Public Class Form1Tests
         File.WriteAllText(registry, "")
         Assert.True(Press("Button2", "Yes"))
         Assert.Equal({"taskkill /f /im explorer.exe", "explorer.exe"}, LogLines(2))
-        Assert.Equal({"HKEY_CLASSES_ROOT\lnkfile\IsShortcut"}, File.ReadAllLines(registry))
+        Assert.Equal({"HKEY_CLASSES_ROOT\lnkfile\IsShortcut", "HKEY_CLASSES_ROOT\piffile\IsShortcut"}, File.ReadAllLines(registry))
     End Sub
 
     <Fact>
