@@ -7,7 +7,7 @@ Public Class Form1
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim c As String
         ' Only Yes proceeds; any other answer leaves the registry untouched.
-        c = MsgBox("确定要操作吗?", vbquestion + vbYesNo, "")
+        c = MsgBox("确定要操作吗?", vbQuestion + vbYesNo, "")
         If c = vbYes Then
             ' Deleting IsShortcut hides the arrow; explorer is killed and relaunched last so the
             ' shell redraws the icons.
