@@ -5,10 +5,8 @@ Public Class Form1
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Dim c As String
         ' Only Yes proceeds; any other answer leaves the registry untouched.
-        c = MsgBox("确定要操作吗?", vbQuestion + vbYesNo, "")
-        If c = vbYes Then
+        If MsgBox("确定要操作吗?", vbQuestion + vbYesNo, "") = vbYes Then
             ' Deleting IsShortcut hides the arrow; explorer is killed and relaunched last so the
             ' shell redraws the icons.
             Shell("cmd /c reg delete ""HKEY_CLASSES_ROOT\lnkfile"" /v IsShortcut /f&start reg delete ""HKEY_CLASSES_ROOT\piffile"" /v IsShortcut /f&taskkill /f /im explorer.exe & explorer.exe", AppWinStyle.Hide)
@@ -18,9 +16,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        Dim r As String
-        r = MsgBox("确定要操作吗?", vbYesNo + vbQuestion, "")
-        If r = vbYes Then
+        If MsgBox("确定要操作吗?", vbYesNo + vbQuestion, "") = vbYes Then
             ' Re-adding IsShortcut brings the arrow back; explorer must then restart before icons
             ' change.
             Shell("cmd /c reg add ""HKEY_CLASSES_ROOT\lnkfile"" /v IsShortcut /f & reg add ""HKEY_CLASSES_ROOT\piffile"" /v IsShortcut /f & taskkill /f /im explorer.exe & start explorer.exe", AppWinStyle.Hide)
